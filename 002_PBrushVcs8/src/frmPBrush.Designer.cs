@@ -437,6 +437,7 @@ namespace PBrushVcs8
             this.picDrawing.Size = new System.Drawing.Size(387, 380);
             this.picDrawing.TabIndex = 22;
             this.picDrawing.TabStop = false;
+            this.picDrawing.Paint += new System.Windows.Forms.PaintEventHandler(this.picDrawing_Paint);
             // 
             // PBrushCtl9
             // 
