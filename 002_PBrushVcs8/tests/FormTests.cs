@@ -73,7 +73,11 @@ namespace PBrushVcs8.Tests
         {
             Choose("optTool8");
             Stroke(MouseButtons.Left, 100);
-            Assert.InRange(Count(Shot(), 190, Color.Black), 1, 29);
+            // Columns 100 to 280 under a solid stroke of the spray's width (30) would hold 5430 ink pixels.
+            Bitmap shot = Shot();
+            int inked = 0;
+            for (int x = 100; x <= 280; x++) inked += Count(shot, x, Color.Black);
+            Assert.InRange(inked, 50, 2700);
         }
 
         [Fact]
