@@ -218,6 +218,16 @@ Public Class frmPBrush
     End Sub
 
 #Region "イベント"
+    Private Sub picDrawing_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picDrawing.Paint
+        Dim hDC As IntPtr
+        On Error Resume Next
+        ' Puts the picture back from the repaint bitmap. GetHdc and ReleaseHdc pair, as in every
+        ' draw path.
+        hDC = grDrawing.GetHdc
+        RepaintBitmapCtl.Repaint(hDC.ToInt32)
+        grDrawing.ReleaseHdc(hDC)
+    End Sub
+
     Private Sub optTool_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles optTool9.CheckedChanged, optTool8.CheckedChanged, optTool7.CheckedChanged, optTool6.CheckedChanged, optTool5.CheckedChanged, optTool4.CheckedChanged, optTool3.CheckedChanged, optTool2.CheckedChanged, optTool10.CheckedChanged, optTool1.CheckedChanged
         Dim OptNo As Short, i As Short

@@ -8,9 +8,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Runs the program's own form on the X display: the buttons are clicked, the pen is the mouse on
-''' the canvas (the tablet stand-in), and the picture is read back from the screen. The VB form
-''' does not repaint its canvas, so after the texture prompt has covered it the repaint bitmap is
-''' put back on it before it is read.
+''' the canvas (the tablet stand-in), and the picture is read back from the screen.
 ''' </summary>
 Public Class FormTests
     Implements IDisposable
@@ -51,7 +49,7 @@ Public Class FormTests
         Using g As Graphics = canvas.CreateGraphics()
             g.Clear(Color.White)
         End Using
-        PutBackRepaintBitmap()
+        canvas.Invalidate()
         Assert.Equal(Color.Black.ToArgb(), Shot().GetPixel(190, 100).ToArgb())
     End Sub
 
@@ -110,7 +108,6 @@ Public Class FormTests
         Dim enableDuringPrompt As Integer = Answer(DialogResult.Yes, "optTexture2")
         Assert.Equal(0, enableDuringPrompt)
         Assert.Equal(1, Find(Of AxWitTabletCtl4)("TabletCtl").Enable)
-        PutBackRepaintBitmap()
         Dim picture As Bitmap = Shot()
         Assert.Equal(picture.Height, Count(picture, 190, DrawingPaper))
         Assert.Equal(picture.Height, Count(picture, 30, DrawingPaper))
@@ -125,7 +122,6 @@ Public Class FormTests
     Public Sub TextureNoKeepsThePicture()
         Stroke(MouseButtons.Left, 100)
         Answer(DialogResult.No, "optTexture3")
-        PutBackRepaintBitmap()
         AssertStroke(Color.Black, 6, Shot(), 100)
     End Sub
 
@@ -142,6 +138,14 @@ Public Class FormTests
         Stroke(MouseButtons.Left, 100)
         Stroke(MouseButtons.Right, 100)
         Assert.Equal(canvas.ClientSize.Height, Count(Shot(), 190, Color.White))
+    End Sub
+
+    <Fact>
+    Public Sub PaintingTheCanvasAgainBringsThePictureBack()
+        Stroke(MouseButtons.Left, 100)
+        canvas.Invalidate()
+        Settle()
+        AssertStroke(Color.Black, 6, Shot(), 100)
     End Sub
 
     <Fact>
@@ -163,11 +167,6 @@ Public Class FormTests
 
     Private Sub Choose(button As String)
         Find(Of RadioButton)(button).PerformClick()
-        Settle()
-    End Sub
-
-    Private Sub PutBackRepaintBitmap()
-        Repaint.Repaint(0)
         Settle()
     End Sub
 
