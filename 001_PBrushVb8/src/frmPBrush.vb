@@ -308,8 +308,9 @@ Public Class frmPBrush
                 If optTexture(i).Equals(sender) Then OptNo = i : Exit For
             Next i
             ' Each texture has its own eraser control, so the texture index also selects the
-            ' eraser.
+            ' eraser, which is given the current size.
             CurEraser = OptNo
+            SetPenSize(PenType.Eraser, CurPenSize)
 
             For i = 0 To PenType.AirBrush
                 PBrushCtl(i).initialize(i, OptNo, True)

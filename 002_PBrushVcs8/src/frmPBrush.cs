@@ -395,8 +395,10 @@ namespace PBrushVcs8
                 }
             }
 
-            // The texture index also selects which eraser control is used from now on.
+            // The texture index also selects which eraser control is used from now on; it is
+            // given the current size.
             CurEraser = Idx;
+            this.SetPenSize((short)PenType.Eraser, CurPenSize);
 
             for (short i = 0; i <= 6; i++)
             {

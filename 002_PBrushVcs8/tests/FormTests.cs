@@ -131,8 +131,13 @@ namespace PBrushVcs8.Tests
         public void TextureNoKeepsThePicture()
         {
             Stroke(MouseButtons.Left, 100);
+            Choose("optTool10");
             Answer(DialogResult.No, "optTexture3");
             AssertStroke(Color.Black, 6, Shot(), 100);
+
+            // The new texture's eraser, already the tool, erases at the current size.
+            Stroke(MouseButtons.Left, 100);
+            Assert.Equal(0, Count(Shot(), 190, Color.Black));
         }
 
         [Fact]
