@@ -94,7 +94,7 @@ namespace PBrushVcs8
             CurPenCr = System.Drawing.Color.Black;
             // These starting values match the buttons checked in the designer: first tool, Normal
             // size, black, white paper.
-            CurPenSize = 1;
+            CurPenSize = (short)PenSize.Normal;
             bTabletStarted = 0;
             bDrawing = 0;
             bEraser = 0;
@@ -152,7 +152,7 @@ namespace PBrushVcs8
             /*------------------------------------*/
             /* ﾍﾟﾝ初期化                          */
             /*------------------------------------*/
-            for (short i = 0; i <= 6; i++)
+            for (short i = 0; i <= (short)PenType.AirBrush; i++)
             {
                 PBrushCtl[i].Initialize(i, 0, false);
                 PBrushCtl[i].SetAntiAlias(true);
@@ -164,43 +164,43 @@ namespace PBrushVcs8
             // Spray and pipe are initialised as brush kind 0 and set apart only by the settings
             // that follow; optTexture_CheckedChanged repeats those settings after its own
             // Initialize calls.
-            PBrushCtl[7].Initialize(0, 0, false);
-            PBrushCtl[7].SetAntiAlias(true);
-            PBrushCtl[7].SetInputOverSamplingRatio(wsMsOsRatio);
-            PBrushCtl[7].SetInterpolationMethod(WITPBRUSH5Lib.tINTERPOLATIONMETHOD.ITM_SPLINE);
-            PBrushCtl[7].SetInterpolationInterval(wsMsInterval);
-            PBrushCtl[7].SprayType = 1;
+            PBrushCtl[(int)PenType.Spray].Initialize(0, 0, false);
+            PBrushCtl[(int)PenType.Spray].SetAntiAlias(true);
+            PBrushCtl[(int)PenType.Spray].SetInputOverSamplingRatio(wsMsOsRatio);
+            PBrushCtl[(int)PenType.Spray].SetInterpolationMethod(WITPBRUSH5Lib.tINTERPOLATIONMETHOD.ITM_SPLINE);
+            PBrushCtl[(int)PenType.Spray].SetInterpolationInterval(wsMsInterval);
+            PBrushCtl[(int)PenType.Spray].SprayType = 1;
 
-            PBrushCtl[8].Initialize(0, 0, false);
-            PBrushCtl[8].SetAntiAlias(true);
-            PBrushCtl[8].SetInputOverSamplingRatio(wsMsOsRatio);
-            PBrushCtl[8].SetInterpolationMethod(WITPBRUSH5Lib.tINTERPOLATIONMETHOD.ITM_SPLINE);
-            PBrushCtl[8].SetInterpolationInterval(wsMsInterval);
+            PBrushCtl[(int)PenType.Pipe].Initialize(0, 0, false);
+            PBrushCtl[(int)PenType.Pipe].SetAntiAlias(true);
+            PBrushCtl[(int)PenType.Pipe].SetInputOverSamplingRatio(wsMsOsRatio);
+            PBrushCtl[(int)PenType.Pipe].SetInterpolationMethod(WITPBRUSH5Lib.tINTERPOLATIONMETHOD.ITM_SPLINE);
+            PBrushCtl[(int)PenType.Pipe].SetInterpolationInterval(wsMsInterval);
             // The hidden picture boxes only hold the two pipe bitmaps.
-            PBrushCtl[8].BrTransparencyBmp = imgPipeTr.Image;
-            PBrushCtl[8].BrLightShadeBmp = imgPipeLS.Image;
+            PBrushCtl[(int)PenType.Pipe].BrTransparencyBmp = imgPipeTr.Image;
+            PBrushCtl[(int)PenType.Pipe].BrLightShadeBmp = imgPipeLS.Image;
 
             // The row is a PenType value and the column a PenSize value; each pair gives the width
             // range a stroke moves within as pressure changes. Crayon at Normal gives 10 to 14.
-            // Rows 2 and 8 have equal minimum and maximum, so their width does not change with
-            // pressure. Row 9 is used for the eraser controls.
+            // The Pencil and Pipe rows have equal minimum and maximum, so their width does not
+            // change with pressure. The Eraser row is used for the eraser controls.
             PenSizeMax = new short[10][];
             PenSizeMin = new short[10][];
-            PenSizeMin[0] = new short[] { 2, 4, 8 }; PenSizeMax[0] = new short[] { 3, 6, 9 };
-            PenSizeMin[1] = new short[] { 2, 4, 8 }; PenSizeMax[1] = new short[] { 3, 6, 9 };
-            PenSizeMin[2] = new short[] { 2, 4, 8 }; PenSizeMax[2] = new short[] { 2, 4, 8 };
-            PenSizeMin[3] = new short[] { 5, 10, 20 }; PenSizeMax[3] = new short[] { 7, 14, 28 };
-            PenSizeMin[4] = new short[] { 1, 2, 4 }; PenSizeMax[4] = new short[] { 10, 20, 30 };
-            PenSizeMin[5] = new short[] { 1, 2, 4 }; PenSizeMax[5] = new short[] { 10, 20, 30 };
-            PenSizeMin[6] = new short[] { 5, 10, 20 }; PenSizeMax[6] = new short[] { 10, 20, 30 };
-            PenSizeMin[7] = new short[] { 8, 16, 24 }; PenSizeMax[7] = new short[] { 15, 30, 45 };
-            PenSizeMin[8] = new short[] { 10, 20, 30 }; PenSizeMax[8] = new short[] { 10, 20, 30 };
-            PenSizeMin[9] = new short[] { 7, 15, 24 }; PenSizeMax[9] = new short[] { 10, 20, 30 };
+            PenSizeMin[(int)PenType.OilyInkPen] = new short[] { 2, 4, 8 }; PenSizeMax[(int)PenType.OilyInkPen] = new short[] { 3, 6, 9 };
+            PenSizeMin[(int)PenType.WaterInkPen] = new short[] { 2, 4, 8 }; PenSizeMax[(int)PenType.WaterInkPen] = new short[] { 3, 6, 9 };
+            PenSizeMin[(int)PenType.Pencil] = new short[] { 2, 4, 8 }; PenSizeMax[(int)PenType.Pencil] = new short[] { 2, 4, 8 };
+            PenSizeMin[(int)PenType.Crayon] = new short[] { 5, 10, 20 }; PenSizeMax[(int)PenType.Crayon] = new short[] { 7, 14, 28 };
+            PenSizeMin[(int)PenType.WaterColor] = new short[] { 1, 2, 4 }; PenSizeMax[(int)PenType.WaterColor] = new short[] { 10, 20, 30 };
+            PenSizeMin[(int)PenType.PaintBrush] = new short[] { 1, 2, 4 }; PenSizeMax[(int)PenType.PaintBrush] = new short[] { 10, 20, 30 };
+            PenSizeMin[(int)PenType.AirBrush] = new short[] { 5, 10, 20 }; PenSizeMax[(int)PenType.AirBrush] = new short[] { 10, 20, 30 };
+            PenSizeMin[(int)PenType.Spray] = new short[] { 8, 16, 24 }; PenSizeMax[(int)PenType.Spray] = new short[] { 15, 30, 45 };
+            PenSizeMin[(int)PenType.Pipe] = new short[] { 10, 20, 30 }; PenSizeMax[(int)PenType.Pipe] = new short[] { 10, 20, 30 };
+            PenSizeMin[(int)PenType.Eraser] = new short[] { 7, 15, 24 }; PenSizeMax[(int)PenType.Eraser] = new short[] { 10, 20, 30 };
 
             /*------------------------------------*/
             /* 消しゴム初期化                     */
             /*------------------------------------*/
-            for (short i = 0; i <= 2; i++)
+            for (short i = 0; i <= (short)EraserType.Canvas; i++)
             {
                 PEraserCtl[i].Initialize(i);
                 PEraserCtl[i].SetInputOverSamplingRatio(wsMsOsRatio);
@@ -214,7 +214,7 @@ namespace PBrushVcs8
             this.SetColorType(CurPen, CurPenCr);
             // Only the starting tool gets colour and width here; other tools get them when
             // selected in optTool_CheckedChanged.
-            this.SetPenSize(CurPen, (short)CurPenSize);
+            this.SetPenSize(CurPen, CurPenSize);
 
             /*------------------------------------*/
             /* ﾄﾞﾛｰｲﾝｸﾞｴﾘｱDC取得/設定            */
@@ -259,10 +259,10 @@ namespace PBrushVcs8
         /// </summary>
         private void SetPenSize(short PType, short PenSize)
         {
-            if (PType == 9) //ｹｼｺﾞﾑ
+            if (PType == (short)PenType.Eraser) //ｹｼｺﾞﾑ
             {
-                PEraserCtl[CurEraser].MaxLineWidth = this.PenSizeMax[9][PenSize];
-                PEraserCtl[CurEraser].MinLineWidth = this.PenSizeMin[9][PenSize];
+                PEraserCtl[CurEraser].MaxLineWidth = this.PenSizeMax[(int)PenType.Eraser][PenSize];
+                PEraserCtl[CurEraser].MinLineWidth = this.PenSizeMin[(int)PenType.Eraser][PenSize];
             }
             else
             {
@@ -274,7 +274,7 @@ namespace PBrushVcs8
         private void SetColorType(short PType, System.Drawing.Color color)
         {
             // Eraser controls take no colour.
-            if (PType != 9) //ｹｼｺﾞﾑ以外
+            if (PType != (short)PenType.Eraser) //ｹｼｺﾞﾑ以外
             {
                 PBrushCtl[PType].Color = color;
             }
@@ -308,7 +308,7 @@ namespace PBrushVcs8
             CurPen = Idx;
 
             //消しゴムか
-            if (Idx == 9)
+            if (Idx == (short)PenType.Eraser)
             {
                 // Selecting the eraser sets bEraser, but PenUp and EraserUp clear it after the
                 // first stroke; the CurPen test in the stroke handlers keeps the eraser tool
@@ -400,17 +400,17 @@ namespace PBrushVcs8
             CurEraser = Idx;
             this.SetPenSize((short)PenType.Eraser, CurPenSize);
 
-            for (short i = 0; i <= 6; i++)
+            for (short i = 0; i <= (short)PenType.AirBrush; i++)
             {
                 PBrushCtl[i].Initialize(i, Idx, true);
             }
 
-            PBrushCtl[7].Initialize(0, Idx, true);
-            PBrushCtl[7].SprayType = 1;
+            PBrushCtl[(int)PenType.Spray].Initialize(0, Idx, true);
+            PBrushCtl[(int)PenType.Spray].SprayType = 1;
 
-            PBrushCtl[8].Initialize(0, Idx, true);
-            PBrushCtl[8].BrTransparencyBmp = imgPipeTr.Image;
-            PBrushCtl[8].BrLightShadeBmp = imgPipeLS.Image;
+            PBrushCtl[(int)PenType.Pipe].Initialize(0, Idx, true);
+            PBrushCtl[(int)PenType.Pipe].BrTransparencyBmp = imgPipeTr.Image;
+            PBrushCtl[(int)PenType.Pipe].BrLightShadeBmp = imgPipeLS.Image;
 
             // Pen events are stopped while the modal prompt is up and the canvas is being filled,
             // and restarted whatever the answer.
