@@ -66,12 +66,12 @@ Public Class frmPBrush
     Private Sub frmPBrushVb_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Short
         On Error Resume Next
-        ' Nothing on a Short gives 0, so the first tool (OilyInkPen) and the first texture. Size 1
-        ' is Normal. These defaults match the buttons the designer checks.
+        ' Nothing on a Short gives 0, so the first tool (OilyInkPen) and the first texture. These
+        ' defaults match the buttons the designer checks.
         CurPen = Nothing
         CurEraser = Nothing
         CurPenCr = Color.Black
-        CurPenSize = 1
+        CurPenSize = PenSize.Normal
         bTabletStarted = False
         bDrawing = False
         bEraser = False
