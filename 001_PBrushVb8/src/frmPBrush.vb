@@ -119,20 +119,20 @@ Public Class frmPBrush
         ' For the first seven tools the index doubles as the brush kind. Spray and Pipe start from
         ' kind 0 and are set up separately below.
         For i = 0 To PenType.AirBrush
-            PBrushCtl(i).initialize(i, 0, False)
+            PBrushCtl(i).Initialize(i, 0, False)
             PBrushCtl(i).SetAntiAlias(True)
             PBrushCtl(i).SetInputOverSamplingRatio(OS_RATIO)
             PBrushCtl(i).SetInterpolationMethod(tINTERPOLATIONMETHOD.WIT_METHOD_CURVE)
             PBrushCtl(i).SetInterpolationInterval(I_INTERVAL)
         Next i
-        PBrushCtl(PenType.Spray).initialize(0, 0, False)
+        PBrushCtl(PenType.Spray).Initialize(0, 0, False)
         PBrushCtl(PenType.Spray).SetAntiAlias(True)
         PBrushCtl(PenType.Spray).SetInputOverSamplingRatio(OS_RATIO)
         PBrushCtl(PenType.Spray).SetInterpolationMethod(tINTERPOLATIONMETHOD.WIT_METHOD_CURVE)
         PBrushCtl(PenType.Spray).SetInterpolationInterval(I_INTERVAL)
         PBrushCtl(PenType.Spray).SprayType = 1
 
-        PBrushCtl(PenType.Pipe).initialize(0, 0, False)
+        PBrushCtl(PenType.Pipe).Initialize(0, 0, False)
         PBrushCtl(PenType.Pipe).SetAntiAlias(True)
         PBrushCtl(PenType.Pipe).SetInputOverSamplingRatio(OS_RATIO)
         PBrushCtl(PenType.Pipe).SetInterpolationMethod(tINTERPOLATIONMETHOD.WIT_METHOD_CURVE)
@@ -213,7 +213,7 @@ Public Class frmPBrush
     Private Sub SetColorType(ByRef PType As Short, ByRef color As Color)
         On Error Resume Next
         If PType <> PenType.Eraser Then
-            PBrushCtl(PType).color = color
+            PBrushCtl(PType).Color = color
         End If
     End Sub
 
@@ -313,13 +313,13 @@ Public Class frmPBrush
             SetPenSize(PenType.Eraser, CurPenSize)
 
             For i = 0 To PenType.AirBrush
-                PBrushCtl(i).initialize(i, OptNo, True)
+                PBrushCtl(i).Initialize(i, OptNo, True)
             Next i
-            PBrushCtl(PenType.Spray).initialize(0, OptNo, True)
+            PBrushCtl(PenType.Spray).Initialize(0, OptNo, True)
             ' Initialize is called again for Spray and Pipe, so their spray type and bitmaps are
             ' set again here, as in Load.
             PBrushCtl(PenType.Spray).SprayType = 1
-            PBrushCtl(PenType.Pipe).initialize(0, OptNo, True)
+            PBrushCtl(PenType.Pipe).Initialize(0, OptNo, True)
             PBrushCtl(PenType.Pipe).BrTransparencyBmp = imgPipeTr.Image
             PBrushCtl(PenType.Pipe).BrLightShadeBmp = imgPipeLS.Image
             ' Tablet events are off while the modal prompt is open, so pen packets cannot draw
