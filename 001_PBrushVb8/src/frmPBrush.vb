@@ -51,8 +51,8 @@ Public Class frmPBrush
     Private optColor(0 To 6) As RadioButton
     Private optTexture(0 To 3) As RadioButton
     ''' <summary>
-    ''' Index by PenType. Slot 9 (Eraser) and slot 10 stay empty, so PenType.Eraser must never index
-    ''' this array; SetPenSize and SetColorType branch on it.
+    ''' Index by PenType. Slot 9 (Eraser) stays empty, so PenType.Eraser must never index this
+    ''' array; SetPenSize and SetColorType branch on it.
     ''' </summary>
     Private PBrushCtl(0 To 9) As AxWITPBRUSH5Lib.AxWitPBrushCtl5
     Private PEraserCtl(0 To 3) As AxWITPBRUSH5Lib.AxWitPEraserCtl5
