@@ -89,8 +89,8 @@ namespace PBrushVcs8
             /*------------------------------------*/
             /* ｺﾝﾄﾛｰﾙ初期化                       */
             /*------------------------------------*/
-            CurPen = 0;
-            CurEraser = 0;
+            CurPen = (short)PenType.OilyInkPen;
+            CurEraser = (short)EraserType.WhitePaper;
             CurPenCr = System.Drawing.Color.Black;
             // These starting values match the buttons checked in the designer: first tool, Normal
             // size, black, white paper.
